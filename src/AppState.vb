@@ -201,7 +201,7 @@ Module AppState
             sr1 = 0
         End If
 
-        sr2 = InStr(sr1 + 1, st, ende)
+        sr2 = InStr(CInt(sr1 + 1), st, ende)
         ' For "<b>hi</b>" with "<b>" and "</b>": sr1 = 1 and sr2 = 6, so the start is 1 + 3 = 4
         ' and the length is 6 - 1 - 3 = 2, giving "hi".
         CutSTR = Mid(st, sr1 + Len(anfang), sr2 - sr1 - Len(anfang))

@@ -1,0 +1,101 @@
+''' <summary>
+''' One class, so xunit runs these one after another: they share the current folder, the culture
+''' and the stored settings, and each test puts them back.
+''' </summary>
+Public Class ExploRadioTests
+    Implements IDisposable
+
+    Private ReadOnly oldDir As String = Environment.CurrentDirectory
+    Private ReadOnly oldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+    Private ReadOnly oldLanguage As String = GetSetting("radio", "settings", "language", "")
+    Private ReadOnly tmp As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    Public Sub New()
+        Directory.CreateDirectory(tmp)
+        Environment.CurrentDirectory = tmp
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        StoreLanguage(Nothing)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Global.ExploRadio.My.MyProject.Forms.Form1 = Nothing
+        StoreLanguage(oldLanguage)
+        Thread.CurrentThread.CurrentCulture = oldCulture
+        Environment.CurrentDirectory = oldDir
+        Directory.Delete(tmp, True)
+    End Sub
+
+    Private Shared Sub StoreLanguage(ByVal value As String)
+        If value <> "" Then
+            SaveSettings("language", value)
+        ElseIf GetSetting("radio", "settings", "language", "") <> "" Then
+            DeleteSetting("radio", "settings", "language")
+        End If
+    End Sub
+
+    Private Shared Function ShowForm1() As Form1
+        Dim f As Form1 = Global.ExploRadio.My.MyProject.Forms.Form1
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StartCreatesDefaultPresetsAndFillsChannelMenu()
+        Dim f As Form1 = ShowForm1()
+
+        Assert.Equal({"Progressive House", "Jazz", "Metal", "Volksmusik", "Rap", "Schranz", "Classic"}, File.ReadAllLines("presets.txt"))
+        Assert.Equal("Channel", f.mnuPresets.Text)
+        Assert.Equal("0: Progressive House", f.mnuPr0.Text)
+        Assert.Equal("3: Volksmusik", f.mnuPr3.Text)
+        Assert.Equal("6: Classic", f.mnuPr6.Text)
+    End Sub
+
+    <Fact>
+    Public Sub UserPresetsStayAndOnlyTheFirstTenReachTheMenu()
+        Dim text As String = String.Join(vbCrLf, Enumerable.Range(0, 12).Select(Function(i) "P" & i))
+        File.WriteAllText("presets.txt", text)
+
+        Dim f As Form1 = ShowForm1()
+
+        Assert.Equal(text, File.ReadAllText("presets.txt"))
+        Assert.Equal("0: P0", f.mnuPr0.Text)
+        Assert.Equal("9: P9", f.mnuPr9.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StoredLanguageWinsAndUnknownCultureFallsBackToEnglish()
+        SaveSettings("language", "de")
+        GetSprache()
+        Assert.Equal("Kanal", lng_presets)
+
+        StoreLanguage(Nothing)
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
+        GetSprache()
+        Assert.Equal("Channel", lng_presets)
+    End Sub
+
+    <Fact>
+    Public Sub TextHelpers()
+        Assert.Equal("b", GetX("a|b|c", 124))
+        Assert.Equal("", GetX("abc", 124))
+        Assert.Equal("hi", CutString("<b>hi</b>", "<b>", "</b>"))
+        Assert.Equal("0:45", CStr(ConvertTime(45)))
+        Assert.Equal("1:00", CStr(ConvertTime(60)))
+        Assert.Equal("2:05", CStr(ConvertTime(125)))
+        Assert.Equal("2:05", CStr(ConvertTime(3725)))
+    End Sub
+
+    <Fact>
+    Public Sub FileHelpers()
+        Assert.Equal(0, GetFiles(Path.Combine(tmp, "missing")).Count)
+
+        Dim dir As String = Directory.CreateDirectory(Path.Combine(tmp, "two")).FullName
+        File.WriteAllText(Path.Combine(dir, "a.txt"), "radio")
+        File.WriteAllText(Path.Combine(dir, "b.txt"), "")
+        Dim found As Collection = GetFiles(dir)
+        Assert.Equal({"a.txt", "b.txt"}, found.Cast(Of String)().Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
+
+        DownloadFile(New Uri(Path.Combine(dir, "a.txt")).AbsoluteUri, "copy.txt")
+        Assert.Equal("radio", File.ReadAllText("copy.txt"))
+    End Sub
+End Class
