@@ -34,12 +34,14 @@ Partial Class Form1
         Me.mnuPr7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPr8 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPr9 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAutostart = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPresets})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPresets, Me.mnuSettings})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(384, 24)
@@ -112,6 +114,19 @@ Partial Class Form1
         Me.mnuPr9.Size = New System.Drawing.Size(180, 22)
         Me.mnuPr9.Text = "9:"
         '
+        'mnuSettings
+        '
+        Me.mnuSettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAutostart})
+        Me.mnuSettings.Name = "mnuSettings"
+        Me.mnuSettings.Size = New System.Drawing.Size(61, 20)
+        Me.mnuSettings.Text = "Settings"
+        '
+        'mnuAutostart
+        '
+        Me.mnuAutostart.Name = "mnuAutostart"
+        Me.mnuAutostart.Size = New System.Drawing.Size(180, 22)
+        Me.mnuAutostart.Text = "Start with Windows"
+        '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -139,5 +154,7 @@ Partial Class Form1
     Friend WithEvents mnuPr7 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPr8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPr9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutostart As System.Windows.Forms.ToolStripMenuItem
 
 End Class

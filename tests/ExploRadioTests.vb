@@ -63,6 +63,27 @@ Public Class ExploRadioTests
     End Sub
 
     <Fact>
+    Public Sub AutostartItemTurnsTheRunValueOnAndOff()
+        Dim run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        Dim name As String = Global.ExploRadio.My.MyProject.Application.Info.ProductName
+        Dim old As Object = run.GetValue(name)
+        Try
+            If old IsNot Nothing Then run.DeleteValue(name)
+            Dim f As Form1 = ShowForm1()
+
+            f.mnuAutostart.PerformClick()
+            Assert.Equal(1, IsAutorun())
+            Assert.True(f.mnuAutostart.Checked)
+
+            f.mnuAutostart.PerformClick()
+            Assert.Equal(0, IsAutorun())
+            Assert.False(f.mnuAutostart.Checked)
+        Finally
+            If old IsNot Nothing Then run.SetValue(name, old)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StoredLanguageWinsAndUnknownCultureFallsBackToEnglish()
         SaveSettings("language", "de")
         GetSprache()
