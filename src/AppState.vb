@@ -44,19 +44,19 @@ Module AppState
     Public TodayListeners As Long
     Sub LadePresets()
 
-        ' Any failure is swallowed, leaving tPRESETS unchanged, which is Nothing on the first
-        ' call.
+        ' Any failure is swallowed, leaving tPRESETS unchanged, or empty on the first call.
         Try
             Dim alltext As String = ""
             Dim lines As String = ""
             Dim line As String
+            Dim presetsFile As String = System.IO.Path.Combine(APPPATH, "presets.txt")
             '// Datei nicht vorhanden? neu erstellen! 
-            If System.IO.File.Exists("presets.txt") = False Then
-                Speichern("presets.txt", "Progressive House" + vbCrLf + "Jazz" + vbCrLf + "Metal" + vbCrLf + "Volksmusik" + vbCrLf + "Rap" + vbCrLf + "Schranz" + vbCrLf + "Classic")
+            If System.IO.File.Exists(presetsFile) = False Then
+                Speichern(presetsFile, "Progressive House" + vbCrLf + "Jazz" + vbCrLf + "Metal" + vbCrLf + "Volksmusik" + vbCrLf + "Rap" + vbCrLf + "Schranz" + vbCrLf + "Classic")
             End If
 
-            If System.IO.File.Exists("presets.txt") = True Then
-                alltext = Laden("presets.txt")
+            If System.IO.File.Exists(presetsFile) = True Then
+                alltext = Laden(presetsFile)
                 ' Lines must end in CRLF. A file with LF-only line ends yields a single entry, and
                 ' a trailing CRLF adds an empty last entry.
                 tPRESETS = Split(alltext, vbCrLf)
@@ -69,12 +69,12 @@ Module AppState
             End If
 
         Catch ex As Exception
-
+            If tPRESETS Is Nothing Then tPRESETS = New String() {}
         End Try
     End Sub
     ''' <summary>
     ''' Only the first ten presets reach the menus, and menu items past the last preset keep their
-    ''' old text. If tPRESETS is still Nothing, the loop throws.
+    ''' old text.
     ''' </summary>
     Sub LadePresetsMenus()
         LadePresets()

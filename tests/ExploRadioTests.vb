@@ -1,6 +1,6 @@
 ''' <summary>
-''' One class, so xunit runs these one after another: they share the current folder, the culture
-''' and the stored settings, and each test puts them back.
+''' One class, so xunit runs these one after another: they share the current folder, APPPATH, the
+''' culture and the stored settings, and each test puts them back.
 ''' </summary>
 Public Class ExploRadioTests
     Implements IDisposable
@@ -8,11 +8,14 @@ Public Class ExploRadioTests
     Private ReadOnly oldDir As String = Environment.CurrentDirectory
     Private ReadOnly oldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private ReadOnly oldLanguage As String = GetSetting("radio", "settings", "language", "")
+    Private ReadOnly oldAppPath As Object = APPPATH
     Private ReadOnly tmp As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly app As String = Path.Combine(tmp, "app")
 
     Public Sub New()
-        Directory.CreateDirectory(tmp)
+        Directory.CreateDirectory(app)
         Environment.CurrentDirectory = tmp
+        APPPATH = app
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
         StoreLanguage(Nothing)
     End Sub
@@ -22,6 +25,7 @@ Public Class ExploRadioTests
         StoreLanguage(oldLanguage)
         Thread.CurrentThread.CurrentCulture = oldCulture
         Environment.CurrentDirectory = oldDir
+        APPPATH = oldAppPath
         Directory.Delete(tmp, True)
     End Sub
 
@@ -43,7 +47,7 @@ Public Class ExploRadioTests
     Public Sub StartCreatesDefaultPresetsAndFillsChannelMenu()
         Dim f As Form1 = ShowForm1()
 
-        Assert.Equal({"Progressive House", "Jazz", "Metal", "Volksmusik", "Rap", "Schranz", "Classic"}, File.ReadAllLines("presets.txt"))
+        Assert.Equal({"Progressive House", "Jazz", "Metal", "Volksmusik", "Rap", "Schranz", "Classic"}, File.ReadAllLines(Path.Combine(app, "presets.txt")))
         Assert.Equal("Channel", f.mnuPresets.Text)
         Assert.Equal("0: Progressive House", f.mnuPr0.Text)
         Assert.Equal("3: Volksmusik", f.mnuPr3.Text)
@@ -53,13 +57,19 @@ Public Class ExploRadioTests
     <Fact>
     Public Sub UserPresetsStayAndOnlyTheFirstTenReachTheMenu()
         Dim text As String = String.Join(vbCrLf, Enumerable.Range(0, 12).Select(Function(i) "P" & i))
-        File.WriteAllText("presets.txt", text)
+        File.WriteAllText(Path.Combine(app, "presets.txt"), text)
 
         Dim f As Form1 = ShowForm1()
 
-        Assert.Equal(text, File.ReadAllText("presets.txt"))
+        Assert.Equal(text, File.ReadAllText(Path.Combine(app, "presets.txt")))
         Assert.Equal("0: P0", f.mnuPr0.Text)
         Assert.Equal("9: P9", f.mnuPr9.Text)
+
+        ' A presets file that cannot be written, as on the first start, leaves the menu as it is.
+        APPPATH = Path.Combine(tmp, "missing")
+        tPRESETS = Nothing
+        LadePresetsMenus()
+        Assert.Equal("0: P0", f.mnuPr0.Text)
     End Sub
 
     <Fact>
