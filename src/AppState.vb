@@ -177,10 +177,11 @@ Module AppState
         Dim sr2 As Integer = 0
 
         ' Returns the text between the first two Chr(t) characters, so "a|b|c" with t = 124 gives
-        ' "b". With no marker the result is "".
+        ' "b". With no marker the result is "", and with one it is the text after it.
         sr1 = InStr(1, d, Chr(t))
         If sr1 = 0 Then Return ""
         sr2 = InStr(sr1 + 1, d, Chr(t))
+        If sr2 = 0 Then sr2 = Len(d) + 1
         ret = Mid(d, sr1 + 1, (sr2) - sr1 - 1)
 
         Return ret
@@ -198,10 +199,10 @@ Module AppState
             sr1 = InStr(st, anfang)
 
         Else
-            sr1 = 0
+            sr1 = 1
         End If
 
-        sr2 = InStr(CInt(sr1 + 1), st, ende)
+        sr2 = InStr(CInt(sr1 + Len(anfang)), st, ende)
         ' For "<b>hi</b>" with "<b>" and "</b>": sr1 = 1 and sr2 = 6, so the start is 1 + 3 = 4
         ' and the length is 6 - 1 - 3 = 2, giving "hi".
         CutSTR = Mid(st, sr1 + Len(anfang), sr2 - sr1 - Len(anfang))
