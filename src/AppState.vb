@@ -103,6 +103,7 @@ Module AppState
         ' The path is quoted so a folder with spaces still starts. If the program moves, this must
         ' run again.
         key.SetValue(My.Application.Info.ProductName, """" & Reflection.Assembly.GetEntryAssembly.Location & """")
+        key.Close()
     End Sub
     Sub RemoveAutorun()
         Dim sKey As Microsoft.Win32.RegistryKey
@@ -110,6 +111,7 @@ Module AppState
         ' DeleteValue throws when the value is missing, so call this only while IsAutorun returns
         ' 1.
         sKey.DeleteValue(My.Application.Info.ProductName)
+        sKey.Close()
     End Sub
     ''' <summary>
     ''' Returns 1 or 0, not a Boolean. Any non-empty value counts, wherever it points.
@@ -119,6 +121,7 @@ Module AppState
         sKey = My.Computer.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
         Dim sValue As String = ""
         sValue = sKey.GetValue(My.Application.Info.ProductName, "")
+        sKey.Close()
         If sValue = "" Then
             '// nicht vorhanden!
             Return 0
