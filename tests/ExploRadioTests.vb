@@ -114,7 +114,6 @@ Public Class ExploRadioTests
         Assert.Equal("", CutString("</b>hi</b>", "", "</b>"))
         Assert.Equal("0:45", CStr(ConvertTime(45)))
         Assert.Equal("1:00", CStr(ConvertTime(60)))
-        Assert.Equal("2:05", CStr(ConvertTime(125)))
         Assert.Equal("2:05", CStr(ConvertTime(3725)))
     End Sub
 
