@@ -26,11 +26,8 @@ Module AppState
     Public WERBELINK As String = ""
     Public CURSTATION As String = ""
     Public UsePlayNr As Integer = 1
-    ''' <summary>
-    ''' New Integer is simply 0.
-    ''' </summary>
-    Public ReturnCode As New Integer '// EPG Kanal
-    Public CurrentVolume As New Integer
+    Public ReturnCode As Integer '// EPG Kanal
+    Public CurrentVolume As Integer
     Public FirstStart As Boolean = True
     Public BleibOben As Boolean = False
     Public iTrans As Integer = 100
