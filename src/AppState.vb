@@ -44,7 +44,6 @@ Module AppState
         ' Any failure is swallowed, leaving tPRESETS unchanged, or empty on the first call.
         Try
             Dim alltext As String = ""
-            Dim lines As String = ""
             Dim line As String
             Dim presetsFile As String = System.IO.Path.Combine(APPPATH, "presets.txt")
             '// Datei nicht vorhanden? neu erstellen! 
@@ -182,7 +181,7 @@ Module AppState
         If sr1 = 0 Then Return ""
         sr2 = InStr(sr1 + 1, d, Chr(t))
         If sr2 = 0 Then sr2 = Len(d) + 1
-        ret = Mid(d, sr1 + 1, (sr2) - sr1 - 1)
+        ret = Mid(d, sr1 + 1, sr2 - sr1 - 1)
 
         Return ret
     End Function
@@ -192,8 +191,6 @@ Module AppState
         Dim sr1 As Long
         Dim sr2 As Long
         Dim CutSTR As String = st
-        Dim Weiter As Long = 0
-        Dim r2 As Long = 0
 
         If anfang <> "" Then
             sr1 = InStr(st, anfang)
@@ -206,7 +203,6 @@ Module AppState
         ' For "<b>hi</b>" with "<b>" and "</b>": sr1 = 1 and sr2 = 6, so the start is 1 + 3 = 4
         ' and the length is 6 - 1 - 3 = 2, giving "hi".
         CutSTR = Mid(st, sr1 + Len(anfang), sr2 - sr1 - Len(anfang))
-        r2 = sr1 + 1
         Return CutSTR
     End Function
     ''' <summary>
